@@ -21,7 +21,7 @@ Public Class Fen_UserControl
         ' Locking is required because the palette changes the drawing from outside a command,
         ' where the document is not locked for it.
         Using Application.DocumentManager.MdiActiveDocument.LockDocument
-            Using acDB As Database = Application.DocumentManager.MdiActiveDocument.Database
+            Dim acDB As Database = Application.DocumentManager.MdiActiveDocument.Database
                 Using myT As Transaction = acDB.TransactionManager.StartTransaction()
                     Dim myLayoutMgr As LayoutManager = LayoutManager.Current
                     myLayoutMgr.CurrentLayout = NomPresenation
@@ -33,7 +33,6 @@ Public Class Fen_UserControl
                     ' Regen redraws the editor so the switched layout shows at once.
                     ed.Regen()
                 End Using
-            End Using
         End Using
     End Sub
 
@@ -44,7 +43,7 @@ Public Class Fen_UserControl
         ListBox_ListeDesPresentation.Items.Clear()
         Dim mydb As Database
         Dim acEd As Editor
-        Dim myDBDictionaryEntry As DictionaryEntry
+        Dim myDBDictionaryEntry As DBDictionaryEntry
         Dim acLayoutMgr As LayoutManager
         Dim myPlo As Layout
         Dim myDBDictionary As DBDictionary
@@ -65,9 +64,9 @@ Public Class Fen_UserControl
             Next
             myT.Commit()
         Catch ex As System.Exception
-            acEd.WriteMessage(ex.ToString)
+            If acEd IsNot Nothing Then acEd.WriteMessage(ex.ToString)
         Finally
-            myT.Dispose()
+            If myT IsNot Nothing Then myT.Dispose()
         End Try
     End Sub
 

@@ -22,7 +22,7 @@ Partial Public Class UserControl1
         ' change.
         Using doclock As DocumentLock = Application.DocumentManager.MdiActiveDocument.LockDocument
 
-            Using db As Database = Application.DocumentManager.MdiActiveDocument.Database
+            Dim db As Database = Application.DocumentManager.MdiActiveDocument.Database
                 Using tr As Transaction = db.TransactionManager.StartTransaction
                     Dim lm As LayoutManager = LayoutManager.Current
                     lm.CurrentLayout = NomPresenation
@@ -38,7 +38,6 @@ Partial Public Class UserControl1
 
 
                 End Using
-            End Using
         End Using
     End Sub
     Public Sub RemplissageListe()
@@ -66,7 +65,7 @@ Partial Public Class UserControl1
             Dim acLayoutDict As DBDictionary
             acLayoutDict = acTrans.GetObject(acCurDb.LayoutDictionaryId, OpenMode.ForRead)
 
-            For Each item As DictionaryEntry In acLayoutDict
+            For Each item As DBDictionaryEntry In acLayoutDict
                 Dim acLayout As Layout
                 acLayout = acTrans.GetObject(item.Value, OpenMode.ForRead)
 
@@ -76,11 +75,12 @@ Partial Public Class UserControl1
             acTrans.Commit()
 
         Catch ex As Exception
-            ' Errors are written to the command line instead of being passed to the caller.
-            ed.WriteMessage(ex.ToString)
+            ' Errors are written to the command line, when there is an editor, instead of being passed
+            ' to the caller.
+            If ed IsNot Nothing Then ed.WriteMessage(ex.ToString)
 
         Finally
-            acTrans.Dispose()
+            If acTrans IsNot Nothing Then acTrans.Dispose()
         End Try
     End Sub
 

@@ -44,6 +44,9 @@ Public Class PaletteTests
         DoubleClic(liste)
         Assert.Equal("Présentation2", LayoutManager.Current.CurrentLayout)
         Assert.Equal("Présentation2", controle.Controls("Label_NomPresentation").Text)
+        ' Le dessin du document reste utilisable : la liste se remplit encore.
+        controle.RemplissageListe()
+        Assert.Equal(3, liste.Items.Count)
     End Sub
 
     <Fact>
@@ -58,6 +61,9 @@ Public Class PaletteTests
         DoubleClic(liste)
         Assert.Equal("Présentation1", LayoutManager.Current.CurrentLayout)
         Assert.Equal("Présentation1", controle.Controls("Label_NomPresentation").Text)
+        ' Le dessin du document reste utilisable : la liste se remplit encore.
+        controle.RemplissageListe()
+        Assert.Equal(3, liste.Items.Count)
     End Sub
 
 End Class

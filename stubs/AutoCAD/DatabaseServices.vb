@@ -20,14 +20,25 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Public Property LayoutName As String
     End Class
 
-    ' Dictionnaire des présentations : chaque entrée donne le nom (Key) et l'ObjectId (Value).
+    Public Structure DBDictionaryEntry
+        Public ReadOnly Property Key As String
+        Public ReadOnly Property Value As ObjectId
+
+        Public Sub New(ByVal nom As String, ByVal id As ObjectId)
+            Key = nom
+            Value = id
+        End Sub
+    End Structure
+
+    ' Dictionnaire des présentations : chaque entrée, un DBDictionaryEntry, donne le nom (Key)
+    ' et l'ObjectId (Value).
     Public Class DBDictionary
         Inherits DBObject
         Implements IEnumerable
         Friend ReadOnly Liste As New List(Of Layout)
 
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return Liste.Select(Function(p) New DictionaryEntry(p.LayoutName, New ObjectId With {.Objet = p})).GetEnumerator()
+            Return Liste.Select(Function(p) New DBDictionaryEntry(p.LayoutName, New ObjectId With {.Objet = p})).GetEnumerator()
         End Function
     End Class
 
@@ -47,10 +58,18 @@ Namespace Autodesk.AutoCAD.DatabaseServices
             End Get
         End Property
 
-        Public ReadOnly Property TransactionManager As New TransactionManager
+        Private Libere As Boolean
 
-        ' Le dessin appartient à son document : le libérer le laisse utilisable.
+        ' Un dessin libéré est détruit : il ne sert plus, même s'il appartient à un document ouvert.
+        Public ReadOnly Property TransactionManager As TransactionManager
+            Get
+                If Libere Then Throw New ObjectDisposedException("Database")
+                Return New TransactionManager
+            End Get
+        End Property
+
         Public Sub Dispose() Implements IDisposable.Dispose
+            Libere = True
         End Sub
     End Class
 
