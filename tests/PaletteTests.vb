@@ -7,7 +7,7 @@ Public Class PaletteTests
     'Nouveau dessin avec deux présentations créées par leur nom
     ' --------------------------------------------------------
     Private Shared Sub NouveauDessin()
-        Application.DocumentManager.Add("Dessin")
+        Application.DocumentManager.Add()
         LayoutManager.Current.CreateLayout("Présentation1")
         LayoutManager.Current.CreateLayout("Présentation2")
     End Sub

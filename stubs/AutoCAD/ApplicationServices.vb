@@ -13,21 +13,16 @@ Namespace Autodesk.AutoCAD.ApplicationServices
         Public Property MdiActiveDocument As Document
 
         ' Ouvre un nouveau dessin, qui devient le document actif et le dessin de travail.
-        Public Function Add(ByVal nom As String) As Document
-            MdiActiveDocument = New Document(nom)
+        Public Function Add() As Document
+            MdiActiveDocument = New Document
             HostApplicationServices.WorkingDatabase = MdiActiveDocument.Database
             Return MdiActiveDocument
         End Function
     End Class
 
     Public Class Document
-        Public ReadOnly Property Name As String
         Public ReadOnly Property Database As New Database
         Public ReadOnly Property Editor As New Editor
-
-        Public Sub New(ByVal nom As String)
-            Name = nom
-        End Sub
 
         Public Function LockDocument() As DocumentLock
             Return New DocumentLock

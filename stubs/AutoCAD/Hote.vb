@@ -6,7 +6,7 @@ Imports Autodesk.AutoCAD.Runtime
 
 Module Hote
     Sub Main(ByVal args As String())
-        Dim dessin As Document = Application.DocumentManager.Add("Dessin1")
+        Dim dessin As Document = Application.DocumentManager.Add()
         For Each nom As String In args.Skip(2)
             LayoutManager.Current.CreateLayout(nom)
         Next
