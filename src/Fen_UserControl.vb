@@ -59,7 +59,7 @@ Public Class Fen_UserControl
             ' The layout dictionary also holds the Model entry, so Model is listed and counted
             ' alongside the sheet layouts.
             For Each myDBDictionaryEntry In myDBDictionary
-                myPlo = CType(myT.GetObject(CType(myDBDictionaryEntry.Value, ObjectId), OpenMode.ForRead), Layout)
+                myPlo = CType(myT.GetObject(myDBDictionaryEntry.Value, OpenMode.ForRead), Layout)
                 Me.ListBox_ListeDesPresentation.Items.Add(myPlo.LayoutName)
             Next
             myT.Commit()

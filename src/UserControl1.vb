@@ -93,6 +93,6 @@ Partial Public Class UserControl1
     End Sub
 
     Private Sub LinkLabel_site_LinkClicked(ByVal sender As Object, ByVal e As LinkLabelLinkClickedEventArgs) Handles LinkLabel_Site.LinkClicked
-        System.Diagnostics.Process.Start(("http://www.palette-auteur.example/"))
+        System.Diagnostics.Process.Start("http://www.palette-auteur.example/")
     End Sub
 End Class
