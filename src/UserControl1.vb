@@ -55,7 +55,7 @@ Partial Public Class UserControl1
 
             ed = Application.DocumentManager.MdiActiveDocument.Editor
 
-            ' 1. list the names of all layouts by accessing the layout Dictionary
+            ' list the names of all layouts by accessing the layout Dictionary
             Dim lm As LayoutManager
             lm = LayoutManager.Current
             Me.Label_NomPresentation.Text = lm.CurrentLayout
